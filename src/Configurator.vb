@@ -1,5 +1,4 @@
 Imports System.Collections
-Imports System.Data.SqlClient
 Imports System.Drawing
 Imports System.Windows.Forms
 Imports System.Xml.XPath
