@@ -10,6 +10,7 @@ Public MustInherit Class FormTest
     Protected Const Dsn As String = "TellaDexTest"
     Protected Shared ReadOnly SqlServer As String
     Private ReadOnly _timers As New List(Of Timer)
+    Private _failure As Exception
 
     Shared Sub New()
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
@@ -40,7 +41,8 @@ Public MustInherit Class FormTest
     End Function
 
     ''' <summary>
-    ''' Calls answer with the first visible form of type T, once one shows.
+    ''' Calls answer with the first visible form of type T, once one shows; a failed answer closes
+    ''' the form and fails the test.
     ''' </summary>
     Protected Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
         Dim timer As New Timer With {.Interval = 50}
@@ -48,7 +50,12 @@ Public MustInherit Class FormTest
                                    Dim shown As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(form) form.Visible)
                                    If shown Is Nothing Then Exit Sub
                                    timer.Stop()
-                                   answer(shown)
+                                   Try
+                                       answer(shown)
+                                   Catch ex As Exception
+                                       _failure = ex
+                                       shown.Close()
+                                   End Try
                                End Sub
         _timers.Add(timer)
         timer.Start()
@@ -90,5 +97,6 @@ Public MustInherit Class FormTest
         For Each timer As Timer In _timers
             timer.Dispose()
         Next
+        If _failure IsNot Nothing Then Throw New Exception("A dialog's answer failed", _failure)
     End Sub
 End Class

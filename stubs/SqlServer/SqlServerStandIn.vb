@@ -37,21 +37,25 @@ Public Module SqlServerStandIn
             Dim stream As NetworkStream = client.GetStream()
             Dim type As Byte
             Dim message() As Byte = Nothing
-            While ReadMessage(stream, type, message)
-                Select Case type
-                    Case PRELOGIN
-                        Send(stream, PreLoginReply())
-                    Case LOGIN7
-                        Dim reply() As Byte = Nothing
-                        Dim loggedIn As Boolean = Login(message, reply)
-                        Send(stream, reply)
-                        If Not loggedIn Then Exit While
-                    Case RPC
-                        Send(stream, Execute(message))
-                    Case Else
-                        Send(stream, Failure(40000, 16, "The SQL Server stand-in does not support this request."))
-                End Select
-            End While
+            Try
+                While ReadMessage(stream, type, message)
+                    Select Case type
+                        Case PRELOGIN
+                            Send(stream, PreLoginReply())
+                        Case LOGIN7
+                            Dim reply() As Byte = Nothing
+                            Dim loggedIn As Boolean = Login(message, reply)
+                            Send(stream, reply)
+                            If Not loggedIn Then Exit While
+                        Case RPC
+                            Send(stream, Execute(message))
+                        Case Else
+                            Send(stream, Failure(40000, 16, "The SQL Server stand-in does not support this request."))
+                    End Select
+                End While
+            Catch ex As IOException
+                ' The client dropped the connection: its session ends.
+            End Try
         End Using
     End Sub
 
