@@ -144,8 +144,8 @@ Public Module spcExtensions
     ''' Trả về số dạng yyyyMMddHHmmss
     ''' </summary>
     <System.Runtime.CompilerServices.Extension()> _
-    Public Function ToDateTimeNumber(ByVal _Date As Date) As Int32
-        Return CInt(String.Format("{0:0000}{1:00}{2:00}{3:00}{4:00}{5:00}", _Date.Year, _Date.Month, _Date.Day, _Date.Hour, _Date.Minute, _Date.Second))
+    Public Function ToDateTimeNumber(ByVal _Date As Date) As Int64
+        Return CLng(String.Format("{0:0000}{1:00}{2:00}{3:00}{4:00}{5:00}", _Date.Year, _Date.Month, _Date.Day, _Date.Hour, _Date.Minute, _Date.Second))
     End Function
 
 #End Region

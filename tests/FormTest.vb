@@ -41,13 +41,13 @@ Public MustInherit Class FormTest
     End Function
 
     ''' <summary>
-    ''' Calls answer with the first visible form of type T, once one shows; a failed answer closes
-    ''' the form and fails the test.
+    ''' Calls answer with the first visible form of type T, and of that title if one is given, once
+    ''' one shows; a failed answer closes the form and fails the test.
     ''' </summary>
-    Protected Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
+    Protected Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T), Optional ByVal title As String = Nothing)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim shown As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(form) form.Visible)
+                                   Dim shown As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(form) form.Visible AndAlso (title Is Nothing OrElse form.Text = title))
                                    If shown Is Nothing Then Exit Sub
                                    timer.Stop()
                                    Try
