@@ -74,7 +74,7 @@ Namespace ComponentFactory.Krypton.Navigator
         Private _imageSmall As Image
 
         ' The page's check button in the navigator's bar.
-        Friend ReadOnly Tab As New RadioButton With {.Appearance = Appearance.Button, .AutoSize = True, .TextImageRelation = TextImageRelation.ImageBeforeText}
+        Friend ReadOnly Tab As New RadioButton With {.Appearance = Appearance.Button, .AutoSize = True, .MinimumSize = New Size(0, 28), .TextImageRelation = TextImageRelation.ImageBeforeText}
 
         Public Property ToolTipTitle As String
         Public Property UniqueName As String
