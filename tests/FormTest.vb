@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The base of the tests that drive the forms: each test has a store of its own; the ODBC DSN and
 ''' the SQL Server stand-in are shared. A modal dialog is answered from a timer that its loop runs.

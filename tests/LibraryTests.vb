@@ -1,5 +1,3 @@
-Imports System.Drawing.Imaging
-
 Public Class InputTests
     Inherits FormTest
 
