@@ -4,7 +4,6 @@
 ' </auto-generated>
 '------------------------------------------------------------------------------
 
-
 Namespace My
 
     Partial Friend Class MyApplication

@@ -4,7 +4,6 @@
 ' </auto-generated>
 '------------------------------------------------------------------------------
 
-
 Namespace My.Resources
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
