@@ -38,6 +38,7 @@ Public Class GridEditTests
         Store("Old", "dsn=a")
         Using form As Configurator = OpenConfigurator()
             TypeInto(form.KDGV, "ConKeyDataGridViewTextBoxColumn", form.KDGV.NewRowIndex, "Added")
+            TypeThenTab(form.KDGV, "dsn=c")
             TypeInto(form.KDGV, "ConKeyDataGridViewTextBoxColumn", 0, "Renamed")
             TypeInto(form.KDGV, "ConStringDataGridViewTextBoxColumn", 0, "dsn=b")
             form.KN.SelectedPage = form.navApplications
@@ -45,7 +46,7 @@ Public Class GridEditTests
         End Using
         Using form As Configurator = OpenConfigurator()
             Assert.Equal({"Renamed", "Added"}, RowKeys(form.KDGV))
-            Assert.Equal("dsn=b", form.KDGV("ConStringDataGridViewTextBoxColumn", 0).Value)
+            Assert.Equal({"dsn=b", "dsn=c"}, {form.KDGV("ConStringDataGridViewTextBoxColumn", 0).Value, form.KDGV("ConStringDataGridViewTextBoxColumn", 1).Value})
         End Using
     End Sub
 End Class
@@ -151,7 +152,7 @@ Public Class AboutTests
         Dim texts As New List(Of String)
         Using form As Configurator = OpenConfigurator()
             WhenShown(Of infoDialog)(Sub(dialog)
-                                         texts.Add(dialog.txtEnviromentInfo.Text)
+                                         texts.Add(dialog.lbHeader.Text)
                                          Raise(dialog, "OnKeyDown", New KeyEventArgs(Keys.Space))
                                      End Sub)
             ButtonOf(form, form.btnAbout).PerformClick()
@@ -161,7 +162,7 @@ Public Class AboutTests
                                      End Sub)
             ButtonOf(form, form.btsAbout).PerformClick()
         End Using
-        Assert.Equal(2, texts.Count)
+        Assert.Equal("TellaDex 1.0.0.0", texts(0))
         For Each line As String In {"Product: TellaDex", "Version:  1.0.0.0", "Computer Name:  " & Environment.MachineName, "Network is Available:  ", "Operating System:  ", "Available Memory/Total Physical Memory:  ", "Available Virtual Memory/Total Virtual Memory:  "}
             Assert.Contains(line, texts(1))
         Next

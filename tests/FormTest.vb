@@ -25,6 +25,12 @@ Public MustInherit Class FormTest
 
     Protected Sub New()
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName)
+        AddHandler Application.ThreadException, AddressOf Failed
+    End Sub
+
+    ' An exception that the message loop catches fails the test, instead of showing its dialog.
+    Private Sub Failed(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        _failure = e.Exception
     End Sub
 
     Protected Shared Sub Store(ByVal key As String, ByVal conString As String)
@@ -71,20 +77,25 @@ Public MustInherit Class FormTest
     End Sub
 
     ''' <summary>
-    ''' Types text into a cell, as a user does. Under Mono the first click on the new row adds a row
-    ''' but stays on the new row, so the user clicks the cell again.
+    ''' Clicks a cell, then types text and Tab as the message loop hands on a user's keys: the first
+    ''' key starts the edit, the characters go to the editing box, Tab to the grid's key handling.
     ''' </summary>
     Protected Shared Sub TypeInto(ByVal grid As DataGridView, ByVal column As String, ByVal row As Integer, ByVal text As String)
         Dim cell As Rectangle = grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False)
         Dim click As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)
-        For times As Integer = 1 To 2
-            Raise(grid, "OnMouseDown", click)
-            Raise(grid, "OnMouseUp", click)
+        Raise(grid, "OnMouseDown", click)
+        Raise(grid, "OnMouseUp", click)
+        TypeThenTab(grid, text)
+    End Sub
+
+    Protected Shared Sub TypeThenTab(ByVal grid As DataGridView, ByVal text As String)
+        Const WM_KEYDOWN As Integer = &H100, WM_CHAR As Integer = &H102
+        Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        wndProc.Invoke(grid, {Message.Create(grid.Handle, WM_KEYDOWN, New IntPtr(AscW(Char.ToUpper(text(0)))), IntPtr.Zero)})
+        For Each character As Char In text
+            wndProc.Invoke(grid.EditingControl, {Message.Create(grid.EditingControl.Handle, WM_CHAR, New IntPtr(AscW(character)), IntPtr.Zero)})
         Next
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = text
-        grid.NotifyCurrentCellDirty(True)
-        grid.EndEdit()
+        grid.EditingControl.PreProcessMessage(Message.Create(grid.EditingControl.Handle, WM_KEYDOWN, New IntPtr(Keys.Tab), IntPtr.Zero))
     End Sub
 
     Protected Shared Function RowKeys(ByVal grid As DataGridView) As String()
@@ -92,9 +103,10 @@ Public MustInherit Class FormTest
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.ThreadException, AddressOf Failed
         For Each timer As Timer In _timers
             timer.Dispose()
         Next
-        If _failure IsNot Nothing Then Throw New Exception("A dialog's answer failed", _failure)
+        If _failure IsNot Nothing Then Throw New Exception("A dialog's answer or the message loop failed", _failure)
     End Sub
 End Class

@@ -18,17 +18,21 @@ Public Class InputTests
     <Fact>
     Public Sub TextThatDoesntMatchIsRefusedWithTheTipOrTheDefaultMessage()
         Dim refusals As New List(Of String)
+        Dim answers As New List(Of String)
         For Each tip As String In {"Digits only", ""}
             WhenShown(Of GetUserInputValue)(Sub(dialog)
                                                 dialog.TextBox1.Text = "abc"
                                                 dialog.btnOK.PerformClick()
-                                                Application.DoEvents()
-                                                refusals.Add(dialog.Visible & "|" & dialog.ErrorProvider1.GetError(dialog.TextBox1))
-                                                dialog.btnCancel.PerformClick()
+                                                WhenShown(Of GetUserInputValue)(Sub(refused)
+                                                                                    refusals.Add(refused.ErrorProvider1.GetError(refused.TextBox1))
+                                                                                    refused.TextBox1.Text = "42"
+                                                                                    refused.btnOK.PerformClick()
+                                                                                End Sub)
                                             End Sub)
-            GetUserInputValue.GetStringMatchRegex("^\d+$", tip)
+            answers.Add(GetUserInputValue.GetStringMatchRegex("^\d+$", tip))
         Next
-        Assert.Equal({"True|Digits only", "True|Value you entered is not valid. the valid pattern is '^\d+$'"}, refusals)
+        Assert.Equal({"Digits only", "Value you entered is not valid. the valid pattern is '^\d+$'"}, refusals)
+        Assert.Equal({"42", "42"}, answers)
     End Sub
 End Class
 

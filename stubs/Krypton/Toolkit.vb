@@ -91,16 +91,29 @@ Namespace ComponentFactory.Krypton.Toolkit
             _owner = owner
         End Sub
 
+        ' The control shows the extra text after the text.
+        Private _extraText As String
+
         Public Property Text As String
             Get
-                Return _owner.Text
+                Return If(String.IsNullOrEmpty(_extraText), _owner.Text, _owner.Text.Remove(_owner.Text.Length - _extraText.Length - 1))
             End Get
             Set(ByVal value As String)
-                _owner.Text = value
+                _owner.Text = If(String.IsNullOrEmpty(_extraText), value, value & " " & _extraText)
             End Set
         End Property
 
         Public Property ExtraText As String
+            Get
+                Return _extraText
+            End Get
+            Set(ByVal value As String)
+                Dim shown As String = Text
+                _extraText = value
+                Text = shown
+            End Set
+        End Property
+
         Public Property Image As Image
         Public Property ImageTransparentColor As Color
         Public ReadOnly Property ImageStates As New ImageStates
@@ -221,6 +234,23 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         Public ReadOnly Property Values As ContentValues
+
+        ' Mono closes a modal form as soon as its DialogResult is set, so the button's result would
+        ' close it before Click runs. As on .NET, the form holds the result while Click runs and
+        ' closes after it, unless Click has set the result back to None.
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            Dim form As Form = FindForm()
+            Dim result As DialogResult = DialogResult
+            If form Is Nothing OrElse result = DialogResult.None Then
+                MyBase.OnClick(e)
+                Return
+            End If
+            GetType(Form).GetField("dialog_result", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, result)
+            DialogResult = DialogResult.None
+            MyBase.OnClick(e)
+            DialogResult = result
+            form.DialogResult = form.DialogResult
+        End Sub
     End Class
 
     Public Class KryptonTextBox
@@ -253,6 +283,18 @@ Namespace ComponentFactory.Krypton.Toolkit
                 Return False
             End Try
         End Function
+
+        ' Mono's grid, once the current cell enters the new row, takes that row away while it is
+        ' current and binds the added item in its place, which ends the new row again and adds more
+        ' items. Here the item is added and the rows are bound afresh, so that it is an ordinary
+        ' row under the current cell and the new row follows it.
+        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+            Dim column As Integer = CurrentCell.ColumnIndex
+            Dim manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
+            manager.AddNew()
+            manager.Refresh()
+            CurrentCell = Rows(manager.Position).Cells(column)
+        End Sub
     End Class
 
     Public Class KryptonDataGridViewButtonColumn
