@@ -94,15 +94,22 @@ Public Class BuilderTests
     End Sub
 
     <Fact>
-    Public Sub TheServerDropDownShowsWhyItCantList()
-        Dim status As String = Nothing
-        Using form As Configurator = Build("", Sub(builder)
-                                                   Raise(builder.cbServer, "OnDropDown", EventArgs.Empty)
-                                                   status = builder.txtStatus.Text
-                                                   builder.Close()
-                                               End Sub)
+    Public Sub TheServerDropDownListsTheServersThatAnswerAndTheirDatabases()
+        Dim standIn As String = Environment.MachineName & "\SQLSTANDIN"
+        Dim servers As String() = Nothing
+        Dim databases As String() = Nothing
+        Using form As Configurator = Build("Server=;Database=;User ID=sa;Password=secret",
+                                           Sub(builder)
+                                               Raise(builder.cbServer, "OnDropDown", EventArgs.Empty)
+                                               servers = builder.cbServer.Items.Cast(Of String)().ToArray()
+                                               builder.cbServer.SelectedItem = standIn
+                                               Raise(builder.cbDatabase, "OnDropDown", EventArgs.Empty)
+                                               databases = builder.cbDatabase.Items.Cast(Of String)().ToArray()
+                                               builder.Close()
+                                           End Sub)
         End Using
-        Assert.Equal(New NotImplementedException().Message & Environment.NewLine, status)
+        Assert.Contains(standIn, servers)
+        Assert.Equal({"master", "Sales"}, databases)
     End Sub
 
     <Fact>

@@ -1,6 +1,8 @@
 ' Stand-in for SQL Server: no SQL Server can be had on these machines. A small TDS server on
-' 127.0.0.1 that logs its own logins in to its own databases and answers the query that
-' GetSchema("Databases") sends; anything else gets an error saying that it is not supported.
+' every address of this machine that logs its own logins in to its own databases and answers the
+' query that GetSchema("Databases") sends; anything else gets an error saying that it is not
+' supported. As the SQL Server Browser service on UDP 1434, it names this machine and its
+' instance SQLSTANDIN with its port.
 '
 ' Start: SqlServerStandIn PORT user=password[,user=password...] database[,database...]
 Public Module SqlServerStandIn
@@ -8,6 +10,7 @@ Public Module SqlServerStandIn
     Private ReadOnly _logins As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _databases As New List(Of String)
     Private ReadOnly _created As Date = Date.Now
+    Private Const INSTANCE As String = "SQLSTANDIN"
 
     Private Const PRELOGIN As Byte = 18
     Private Const LOGIN7 As Byte = 16
@@ -22,9 +25,11 @@ Public Module SqlServerStandIn
             _logins(parts(0)) = parts(1)
         Next
         _databases.AddRange(args(2).Split(","c))
-        Dim listener As New TcpListener(IPAddress.Loopback, CInt(args(0)))
+        Dim listener As New TcpListener(IPAddress.Any, CInt(args(0)))
         listener.Start()
-        Console.WriteLine("SQL Server stand-in on 127.0.0.1,{0}", args(0))
+        Dim browser As New Threading.Thread(Sub() Browse(args(0))) With {.IsBackground = True}
+        browser.Start()
+        Console.WriteLine("SQL Server stand-in on 127.0.0.1,{0} and {1}\{2}", args(0), Environment.MachineName, INSTANCE)
         Do
             Dim client As TcpClient = listener.AcceptTcpClient()
             Dim session As New Threading.Thread(Sub() Serve(client)) With {.IsBackground = True}
@@ -56,6 +61,24 @@ Public Module SqlServerStandIn
             Catch ex As IOException
                 ' The client dropped the connection: its session ends.
             End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The Browser service: a request of 2 or 3 (every instance), or of 4 followed by this
+    ''' instance's name, gets 5, the answer's length, then the instance's pairs.
+    ''' </summary>
+    Private Sub Browse(ByVal port As String)
+        Dim answer() As Byte = Encoding.ASCII.GetBytes(String.Format("ServerName;{0};InstanceName;{1};IsClustered;No;Version;11.0.0;tcp;{2};;", Environment.MachineName, INSTANCE, port))
+        Dim reply() As Byte = New Byte() {5, CByte(answer.Length And 255), CByte(answer.Length >> 8)}.Concat(answer).ToArray()
+        Using service As New UdpClient(1434)
+            Do
+                Dim client As IPEndPoint = Nothing
+                Dim request() As Byte = service.Receive(client)
+                If request(0) = 2 OrElse request(0) = 3 OrElse (request(0) = 4 AndAlso Encoding.ASCII.GetString(request, 1, request.Length - 1).TrimEnd(ChrW(0)).Equals(INSTANCE, StringComparison.OrdinalIgnoreCase)) Then
+                    service.Send(reply, reply.Length, client)
+                End If
+            Loop
         End Using
     End Sub
 
