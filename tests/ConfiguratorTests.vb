@@ -106,8 +106,14 @@ Public Class RowTests
                                             dialog.btnOK.PerformClick()
                                         End Sub)
         Using form As Configurator = OpenConfigurator()
+            ' F3 from a row below the first.
+            form.KDGV.CurrentCell = form.KDGV.Rows(2).Cells("ConKeyDataGridViewTextBoxColumn")
             Raise(form.KDGV, "OnKeyDown", New KeyEventArgs(Keys.F3))
             Assert.Equal({"One", "Three"}, RowKeys(form.KDGV))
+            ' A sort from the filtered list's second row lists every connection again.
+            form.KDGV.CurrentCell = form.KDGV.Rows(1).Cells("ConKeyDataGridViewTextBoxColumn")
+            Raise(form.KDGV, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(form.KDGV.Columns("ConKeyDataGridViewTextBoxColumn").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.Equal({"One", "Three", "Two"}, RowKeys(form.KDGV))
         End Using
     End Sub
 End Class

@@ -295,6 +295,22 @@ Namespace ComponentFactory.Krypton.Toolkit
             manager.Refresh()
             CurrentCell = Rows(manager.Position).Cells(column)
         End Sub
+
+        ' Mono's grid, when its list is replaced by a shorter one while a row beyond the new list
+        ' is current, rebinds its rows on the manager's metadata change while the position still
+        ' names that row, and throws. The manager is refreshed first, which moves its position
+        ' into the new list.
+        Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
+            Dim manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
+            RemoveHandler manager.MetaDataChanged, AddressOf KeepPositionInList
+            AddHandler manager.MetaDataChanged, AddressOf KeepPositionInList
+            MyBase.OnDataBindingComplete(e)
+        End Sub
+
+        Private Sub KeepPositionInList(ByVal sender As Object, ByVal e As EventArgs)
+            Dim manager As CurrencyManager = CType(sender, CurrencyManager)
+            If manager.Position >= manager.Count Then manager.Refresh()
+        End Sub
     End Class
 
     Public Class KryptonDataGridViewButtonColumn
