@@ -273,17 +273,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property HideOuterBorders As Boolean
         Public ReadOnly Property StateCommon As New PaletteState
 
-        ' Mono's grid, bound to a list that is replaced while a cell is current and the new row
-        ' shows, moves its currency manager to a row of the old list and throws; the current cell
-        ' is then left as it is.
-        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
-            Try
-                Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
-            Catch ex As IndexOutOfRangeException
-                Return False
-            End Try
-        End Function
-
         ' Mono's grid, once the current cell enters the new row, takes that row away while it is
         ' current and binds the added item in its place, which ends the new row again and adds more
         ' items. Here the item is added and the rows are bound afresh, so that it is an ordinary
