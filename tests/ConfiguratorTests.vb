@@ -49,6 +49,17 @@ Public Class GridEditTests
             Assert.Equal({"dsn=b", "dsn=c"}, {form.KDGV("ConStringDataGridViewTextBoxColumn", 0).Value, form.KDGV("ConStringDataGridViewTextBoxColumn", 1).Value})
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EnteringTheNewRowAndLeavingItWithoutTypingAddsNoRow()
+        Store("Old", "dsn=a")
+        Using form As Configurator = OpenConfigurator()
+            ClickAt(form.KDGV, "ConKeyDataGridViewTextBoxColumn", form.KDGV.NewRowIndex)
+            ClickAt(form.KDGV, "ConKeyDataGridViewTextBoxColumn", 0)
+            Assert.Equal(2, form.KDGV.Rows.Count)
+            Assert.Equal(1, form.ConnectionListBindingSource.Count)
+        End Using
+    End Sub
 End Class
 
 Public Class RowTests

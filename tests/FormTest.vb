@@ -81,11 +81,15 @@ Public MustInherit Class FormTest
     ''' key starts the edit, the characters go to the editing box, Tab to the grid's key handling.
     ''' </summary>
     Protected Shared Sub TypeInto(ByVal grid As DataGridView, ByVal column As String, ByVal row As Integer, ByVal text As String)
+        ClickAt(grid, column, row)
+        TypeThenTab(grid, text)
+    End Sub
+
+    Protected Shared Sub ClickAt(ByVal grid As DataGridView, ByVal column As String, ByVal row As Integer)
         Dim cell As Rectangle = grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False)
         Dim click As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)
         Raise(grid, "OnMouseDown", click)
         Raise(grid, "OnMouseUp", click)
-        TypeThenTab(grid, text)
     End Sub
 
     Protected Shared Sub TypeThenTab(ByVal grid As DataGridView, ByVal text As String)

@@ -273,17 +273,43 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property HideOuterBorders As Boolean
         Public ReadOnly Property StateCommon As New PaletteState
 
+        ' The item added for the new row, until a cell of it is edited. Until then its row stands
+        ' for the new row, as on .NET, and the grid shows no other.
+        Private _added As Object
+
         ' Mono's grid, once the current cell enters the new row, takes that row away while it is
         ' current and binds the added item in its place, which ends the new row again and adds more
         ' items. Here the item is added and the rows are bound afresh, so that it is an ordinary
-        ' row under the current cell and the new row follows it.
+        ' row under the current cell.
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
             Dim column As Integer = CurrentCell.ColumnIndex
             Dim manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
             manager.AddNew()
             manager.Refresh()
             CurrentCell = Rows(manager.Position).Cells(column)
+            _added = manager.Current
+            AllowUserToAddRows = False
         End Sub
+
+        Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
+            If _added IsNot Nothing AndAlso e.RowIndex >= 0 AndAlso Rows(e.RowIndex).DataBoundItem Is _added Then
+                _added = Nothing
+                AllowUserToAddRows = True
+            End If
+            MyBase.OnCellValueChanged(e)
+        End Sub
+
+        ' As on .NET, the added item goes again once the current cell leaves its row unedited.
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If Not MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick) Then Return False
+            If _added IsNot Nothing AndAlso (CurrentRow Is Nothing OrElse CurrentRow.DataBoundItem IsNot _added) Then
+                Dim added As Object = _added
+                _added = Nothing
+                CType(BindingContext(DataSource, DataMember), CurrencyManager).List.Remove(added)
+                AllowUserToAddRows = True
+            End If
+            Return True
+        End Function
 
         ' Mono's grid, when its list is replaced by a shorter one while a row beyond the new list
         ' is current, rebinds its rows on the manager's metadata change while the position still
