@@ -30,6 +30,24 @@ Public Class BuilderTests
     End Sub
 
     <Fact>
+    Public Sub BuildOnTheNewRowKeepsTheBuiltRowForTheKeyTypedAfter()
+        Store("Old", "dsn=a")
+        WhenShown(Sub(builder As ConnectionBuilder)
+                      builder.KryptonNavigator1.SelectedPage = builder.ODBCPage
+                      builder.ODBCComboBox.Text = Dsn
+                      builder.btnOK.PerformClick()
+                  End Sub)
+        Using form As Configurator = OpenConfigurator()
+            ClickAt(form.KDGV, "Build", form.KDGV.NewRowIndex)
+            ClickCell(form.KDGV, "Build", 1)
+            Assert.Equal(3, form.KDGV.Rows.Count)
+            Assert.Equal("dsn=TellaDexTest;", form.KDGV("ConStringDataGridViewTextBoxColumn", 1).Value)
+            TypeInto(form.KDGV, "ConKeyDataGridViewTextBoxColumn", 1, "Built")
+        End Using
+        Assert.Equal("dsn=TellaDexTest;", ConnectionList.GetConnectionList().Single(Function(con) con.ConKey = "Built").ConString)
+    End Sub
+
+    <Fact>
     Public Sub AnOdbcRowOpensOnTheOdbcPageAndClosingLeavesTheRow()
         Dim filled As String = Nothing
         Using form As Configurator = Build("dsn=Sales;uid=sa", Sub(builder)

@@ -319,12 +319,24 @@ Namespace ComponentFactory.Krypton.Toolkit
             Dim manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
             RemoveHandler manager.MetaDataChanged, AddressOf KeepPositionInList
             AddHandler manager.MetaDataChanged, AddressOf KeepPositionInList
+            RemoveHandler manager.ItemChanged, AddressOf KeepAddedChangedByProgram
+            AddHandler manager.ItemChanged, AddressOf KeepAddedChangedByProgram
             MyBase.OnDataBindingComplete(e)
         End Sub
 
         Private Sub KeepPositionInList(ByVal sender As Object, ByVal e As EventArgs)
             Dim manager As CurrencyManager = CType(sender, CurrencyManager)
             If manager.Position >= manager.Count Then manager.Refresh()
+        End Sub
+
+        ' The added item that the program changes and shows through a reset of the bindings (a built
+        ' string) stays, as an edited one does. The manager tells of the reset before the grid
+        ' rebinds its rows and moves the current cell.
+        Private Sub KeepAddedChangedByProgram(ByVal sender As Object, ByVal e As ItemChangedEventArgs)
+            If _added IsNot Nothing AndAlso CType(sender, CurrencyManager).List.Contains(_added) Then
+                _added = Nothing
+                AllowUserToAddRows = True
+            End If
         End Sub
     End Class
 
