@@ -311,10 +311,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             Return True
         End Function
 
-        ' Mono's grid, when its list is replaced by a shorter one while a row beyond the new list
-        ' is current, rebinds its rows on the manager's metadata change while the position still
-        ' names that row, and throws. The manager is refreshed first, which moves its position
-        ' into the new list.
+        ' Each binding hooks the two handlers below to its manager, once.
         Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
             Dim manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
             RemoveHandler manager.MetaDataChanged, AddressOf KeepPositionInList
@@ -324,6 +321,10 @@ Namespace ComponentFactory.Krypton.Toolkit
             MyBase.OnDataBindingComplete(e)
         End Sub
 
+        ' Mono's grid, when its list is replaced by a shorter one while a row beyond the new list
+        ' is current, rebinds its rows on the manager's metadata change while the position still
+        ' names that row, and throws. The manager is refreshed first, which moves its position
+        ' into the new list.
         Private Sub KeepPositionInList(ByVal sender As Object, ByVal e As EventArgs)
             Dim manager As CurrencyManager = CType(sender, CurrencyManager)
             If manager.Position >= manager.Count Then manager.Refresh()
