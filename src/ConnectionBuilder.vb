@@ -71,9 +71,8 @@ Public Class ConnectionBuilder
                 Me.ErrorProvider1.SetError(ODBCComboBox, "")
             End If
             Try
-                ' Unlike MyConStr, these values are not trimmed and empty uid or pwd pairs are
-                ' kept.
-                Dim Obj As New ConnectionStr With {._conString = String.Format("dsn={0};uid={1};pwd={2};", ODBCComboBox.Text, ODBCUIDTextBox.Text, ODBCPWDTextBox.Text)}
+                ' The string tested is the one that OK returns.
+                Dim Obj As New ConnectionStr With {._conString = MyConStr()}
                 Dim sss As String = Obj.Ping()
                 ShowStatus(sss)
             Catch ex As Exception
@@ -142,14 +141,14 @@ Public Class ConnectionBuilder
             ' The database list is read over a SQL login with an explicit timeout. The password
             ' may be empty.
             Dim con As String = String.Format("Server={0};Database={1};User ID={2};Password={3};Connect Timeout={4}", cbServer.Text.Trim(), cbDatabase.Text.Trim(), txtUid.Text.Trim(), txtPassword.Text.Trim(), Regex.Match(NZ(txtTimeout.Text.Trim(), 30), "[0-9]+").Value)
+            ' Each opening lists the databases of the server named now, not those of an earlier one.
+            cbDatabase.Items.Clear()
             Using conn As New SqlClient.SqlConnection(con)
                 conn.Open()
                 Dim dtTable As DataTable = conn.GetSchema("Databases")
                 Dim dbname As String
                 For Each row In dtTable.Rows
                     dbname = row("database_name").ToString()
-                    ' Items are never cleared, so names from an earlier server stay listed. The
-                    ' check only stops repeated openings from adding duplicates.
                     If Not cbDatabase.Items.Contains(dbname) Then cbDatabase.Items.Add(dbname)
                 Next
             End Using
@@ -244,55 +243,56 @@ Public Class ConnectionBuilder
 
 #Region "Show infotmation"
     Public Shared Function BuildSQLConStr(Optional ByVal ExistingConStr As String = "") As String
-        Dim oForm As New ConnectionBuilder
-        If ExistingConStr.StartsWith("dsn=", StringComparison.OrdinalIgnoreCase) Then
-            ' Each key's value runs up to the next semicolon. A missing key leaves the box empty,
-            ' so "DSN=Sales;UID=sa" gives Sales and sa with no password.
-            oForm.ODBCComboBox.Text = Regex.Match(ExistingConStr, "(?<=dsn\=)[^\;]+", RegexOptions.IgnoreCase).Value
-            oForm.ODBCUIDTextBox.Text = Regex.Match(ExistingConStr, "(?<=uid\=)[^\;]+", RegexOptions.IgnoreCase).Value
-            oForm.ODBCPWDTextBox.Text = Regex.Match(ExistingConStr, "(?<=pwd\=)[^\;]+", RegexOptions.IgnoreCase).Value
-            oForm.KryptonNavigator1.SelectedPage = oForm.ODBCPage
-        Else
-            Dim _NetName, _Time As String
-            _NetName = String.Empty
-            _Time = String.Empty
-            ' The Net name parsed from the existing string is mapped back to the enum. An unknown
-            ' or missing name gives na, so no Net key is written unless the user picks a protocol.
-            ConnectionStr.BreakDownConString(ExistingConStr, oForm.cbServer.Text, oForm.cbDatabase.Text, oForm.txtUid.Text, oForm.txtPassword.Text, _NetName, _Time)
-            Select Case _NetName
-                Case Net.dbmsgnet.ToString
-                    oForm._net = Net.dbmsgnet
-                Case Net.dbmsrpcn.ToString
-                    oForm._net = Net.dbmsrpcn
-                Case Net.dbmssocn.ToString
-                    oForm._net = Net.dbmssocn
-                Case Net.dbmsspxn.ToString
-                    oForm._net = Net.dbmsspxn
-                Case Net.Dbmsvinn.ToString
-                    oForm._net = Net.Dbmsvinn
-                Case Net.dbnmpntw.ToString
-                    oForm._net = Net.dbnmpntw
-                Case Else
-                    oForm._net = Net.na
-            End Select
+        Using oForm As New ConnectionBuilder
+            If ExistingConStr.StartsWith("dsn=", StringComparison.OrdinalIgnoreCase) Then
+                ' Each key's value runs up to the next semicolon. A missing key leaves the box empty,
+                ' so "DSN=Sales;UID=sa" gives Sales and sa with no password.
+                oForm.ODBCComboBox.Text = Regex.Match(ExistingConStr, "(?<=dsn\=)[^\;]+", RegexOptions.IgnoreCase).Value
+                oForm.ODBCUIDTextBox.Text = Regex.Match(ExistingConStr, "(?<=uid\=)[^\;]+", RegexOptions.IgnoreCase).Value
+                oForm.ODBCPWDTextBox.Text = Regex.Match(ExistingConStr, "(?<=pwd\=)[^\;]+", RegexOptions.IgnoreCase).Value
+                oForm.KryptonNavigator1.SelectedPage = oForm.ODBCPage
+            Else
+                Dim _NetName, _Time As String
+                _NetName = String.Empty
+                _Time = String.Empty
+                ' The Net name parsed from the existing string is mapped back to the enum. An unknown
+                ' or missing name gives na, so no Net key is written unless the user picks a protocol.
+                ConnectionStr.BreakDownConString(ExistingConStr, oForm.cbServer.Text, oForm.cbDatabase.Text, oForm.txtUid.Text, oForm.txtPassword.Text, _NetName, _Time)
+                Select Case _NetName
+                    Case Net.dbmsgnet.ToString
+                        oForm._net = Net.dbmsgnet
+                    Case Net.dbmsrpcn.ToString
+                        oForm._net = Net.dbmsrpcn
+                    Case Net.dbmssocn.ToString
+                        oForm._net = Net.dbmssocn
+                    Case Net.dbmsspxn.ToString
+                        oForm._net = Net.dbmsspxn
+                    Case Net.Dbmsvinn.ToString
+                        oForm._net = Net.Dbmsvinn
+                    Case Net.dbnmpntw.ToString
+                        oForm._net = Net.dbnmpntw
+                    Case Else
+                        oForm._net = Net.na
+                End Select
 
-            ' This must follow the _net assignment, because NetworkLibrary reads _net. With na it
-            ' returns an empty string, which matches no item in the list.
-            oForm.cbNet.SelectedItem = oForm.NetworkLibrary
-            oForm.txtTimeout.Text = _Time
-            oForm.KryptonNavigator1.SelectedPage = oForm.SQLPage
-        End If
+                ' This must follow the _net assignment, because NetworkLibrary reads _net. With na it
+                ' returns an empty string, which matches no item in the list.
+                oForm.cbNet.SelectedItem = oForm.NetworkLibrary
+                oForm.txtTimeout.Text = _Time
+                oForm.KryptonNavigator1.SelectedPage = oForm.SQLPage
+            End If
 
 
-        ' Any result other than OK throws, so callers must catch the exception to detect a
-        ' cancelled dialog. On OK the string is returned whatever the test shows.
-        Dim res As DialogResult = oForm.ShowDialog
-        If res = Windows.Forms.DialogResult.OK Then
-            oForm.btnTest.PerformClick()
-            Return oForm.MyConStr
-        Else
-            Throw New Exception("No Connection String is set")
-        End If
+            ' Any result other than OK throws, so callers must catch the exception to detect a
+            ' cancelled dialog. On OK the string is returned whatever the test shows.
+            Dim res As DialogResult = oForm.ShowDialog
+            If res = Windows.Forms.DialogResult.OK Then
+                oForm.btnTest.PerformClick()
+                Return oForm.MyConStr
+            Else
+                Throw New Exception("No Connection String is set")
+            End If
+        End Using
 
     End Function
 

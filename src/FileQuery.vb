@@ -27,21 +27,24 @@ Public Class FileQuery
 
         Dim dir As String
 
-        If String.IsNullOrEmpty(FileTextBox.Text) Then
+        If String.IsNullOrEmpty(FileTextBox.Text.TrimEnd) Then
 
             dir = My.Computer.FileSystem.CurrentDirectory
 
         Else
             dir = Path.GetFullPath(FileTextBox.Text.TrimEnd)
+            ' A chosen file name opens the dialog in that file's folder.
+            If Not Directory.Exists(dir) Then dir = Path.GetDirectoryName(dir)
         End If
 
-        Dim temp As New System.Windows.Forms.SaveFileDialog()
+        Using temp As New System.Windows.Forms.SaveFileDialog()
 
-        temp.InitialDirectory = dir
+            temp.InitialDirectory = dir
 
-        If temp.ShowDialog() = DialogResult.OK Then
-            FileTextBox.Text = temp.FileName
-        End If
+            If temp.ShowDialog() = DialogResult.OK Then
+                FileTextBox.Text = temp.FileName
+            End If
+        End Using
 
     End Sub
 

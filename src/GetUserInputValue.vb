@@ -76,6 +76,9 @@ Public Class GetUserInputValue
         Catch ex As System.Exception
             TextLogger.Log(Me.Name)
             TextLogger.Log(ex)
+            ' A bad pattern keeps the dialog open with its error, instead of closing as a cancel.
+            ErrorProvider1.SetError(TextBox1, ex.Message)
+            Me.DialogResult = Windows.Forms.DialogResult.None
         End Try
     End Sub
 End Class

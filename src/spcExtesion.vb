@@ -230,11 +230,11 @@ Public Module spcExtensions
     ''' </summary>
     <System.Runtime.CompilerServices.Extension()> _
     Public Function ToImg(ByVal ImageBase64Str As String) As Image
-        ' Empty or bad Base64 and unreadable image data return Nothing instead of throwing.
+        ' Empty or bad Base64 and unreadable image data return Nothing instead of throwing. The
+        ' stream stays open, because the image reads from it for as long as it lives.
         Try
-            Using ms As New MemoryStream(Convert.FromBase64String(ImageBase64Str))
-                Return Bitmap.FromStream(ms)
-            End Using
+            Dim ms As New MemoryStream(Convert.FromBase64String(ImageBase64Str))
+            Return Bitmap.FromStream(ms)
         Catch ex As Exception
             Return Nothing
         End Try

@@ -40,22 +40,28 @@ Public Class FileQueryTests
     Inherits FormTest
 
     <Fact>
-    Public Sub TheLinkAndF5PutTheSavedFileIntoTheBox()
+    Public Sub TheLinkAndF5PutTheSavedFileIntoTheBoxAndOpenAgainInItsFolder()
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-        Using host As New Form, box As New TextBox With {.Text = folder}, picker As New FileQuery
+        Using host As New Form, box As New TextBox With {.Text = Path.Combine(folder, "old.txt")}, picker As New FileQuery
             picker.FileText = box
             host.Controls.AddRange({box, picker})
             host.Show()
-            For Each open As Action In {Sub() Raise(picker.KryptonLinkLabel1, "OnClick", EventArgs.Empty), Sub() Raise(box, "OnKeyDown", New KeyEventArgs(Keys.F5))}
-                WhenShown(Of Form)(Sub(dialog)
-                                       Dim controls As List(Of Control) = dialog.Controls.Cast(Of Control)().ToList()
-                                       controls.OfType(Of ComboBox)().First(Function(name) name.DropDownStyle = ComboBoxStyle.DropDown).Text = "chosen.txt"
-                                       controls.OfType(Of Button)().First(Function(button) button.Text = "Save").PerformClick()
-                                   End Sub, "Save As")
-                box.Text = folder
+            Dim answer As Action(Of Form) = Sub(dialog)
+                                                Dim controls As List(Of Control) = dialog.Controls.Cast(Of Control)().ToList()
+                                                controls.OfType(Of ComboBox)().First(Function(name) name.DropDownStyle = ComboBoxStyle.DropDown).Text = "chosen.txt"
+                                                controls.OfType(Of Button)().First(Function(button) button.Text = "Save").PerformClick()
+                                            End Sub
+            Dim pressF5 As Action = Sub() Raise(box, "OnKeyDown", New KeyEventArgs(Keys.F5))
+            For Each open As Action In {Sub() Raise(picker.KryptonLinkLabel1, "OnClick", EventArgs.Empty), pressF5}
+                WhenShown(answer, "Save As")
                 open()
                 Assert.Equal(Path.Combine(folder, "chosen.txt"), box.Text)
             Next
+            ' A box of blanks opens in the current directory.
+            box.Text = " "
+            WhenShown(answer, "Save As")
+            pressF5()
+            Assert.Equal(Path.Combine(Environment.CurrentDirectory, "chosen.txt"), box.Text)
         End Using
     End Sub
 End Class
