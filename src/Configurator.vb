@@ -33,7 +33,7 @@ Public Class Configurator
 
 
 
-    Private Sub KDGV_CellContentClick2(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles KDGV.CellContentClick
+    Private Sub KDGV_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles KDGV.CellContentClick
 
         Dim conStr As ConnectionStr
         Try
