@@ -57,8 +57,7 @@ Public Class ConnectionBuilder
 
             Try
                 Dim Obj As New ConnectionStr With {._conString = MyConStr()}
-                Dim sss As String = Obj.Ping()
-                ShowStatus(sss)
+                ShowStatus(Obj.Ping())
             Catch ex As Exception
                 ShowStatus(ex.Message)
 
@@ -73,8 +72,7 @@ Public Class ConnectionBuilder
             Try
                 ' The string tested is the one that OK returns.
                 Dim Obj As New ConnectionStr With {._conString = MyConStr()}
-                Dim sss As String = Obj.Ping()
-                ShowStatus(sss)
+                ShowStatus(Obj.Ping())
             Catch ex As Exception
                 ShowStatus(ex.Message)
 

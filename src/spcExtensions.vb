@@ -71,8 +71,7 @@ Public Module spcExtensions
         If String.IsNullOrEmpty(nodeCode) Then
             Return String.Empty
         End If
-        Dim s As String = Regex.Match(nodeCode.Trim(), Regex_Family).ToString().Trim
-        Return s
+        Return Regex.Match(nodeCode.Trim(), Regex_Family).ToString().Trim
 
     End Function
 
@@ -93,8 +92,7 @@ Public Module spcExtensions
             Return String.Empty
         End If
         Dim familyCode As String = Regex.Match(nodeCode.Trim(), Regex_Family).ToString().Trim
-        Dim p As String = Regex.Match(familyCode, Regex_Leaf).ToString().Trim
-        Return p
+        Return Regex.Match(familyCode, Regex_Leaf).ToString().Trim
 
     End Function
 
